@@ -184,7 +184,7 @@ Partial Public Class frm_AutoShutdown
                 My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\DRAVINOR", "AppTimerbarEnable", "YES") : AppTimerbarEnable = "YES"
             End If
             If My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\DRAVINOR", "AppRGBbar", Nothing) Is Nothing Then
-                My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\DRAVINOR", "AppRGBbar", "YES") : AppTimerbarEnable = "AppRGBbar"
+                My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\DRAVINOR", "AppRGBbar", "YES") : AppRGBbar = "YES"
             End If
             If My.Computer.Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\DRAVINOR", "AppNAUShutDownTime", Nothing) Is Nothing Then
                 My.Computer.Registry.SetValue("HKEY_LOCAL_MACHINE\SOFTWARE\DRAVINOR", "AppNAUShutDownTime", "30") : AppNAUShutDownTime = "30"
