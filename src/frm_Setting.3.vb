@@ -334,7 +334,7 @@ Partial Public Class frm_Setting
         End If
     End Sub
 
-    Private Sub cb_enable_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cb_enable.TextChanged
+    Private Sub cb_enable_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cb_enable.TextChanged, cb_enable.SelectedIndexChanged
         ' The save button is gated only when frm_AutoShutdown.CamefromAdminLogin is True. In that
         ' case, choosing "YES" disables saving and any other value enables it. Otherwise this
         ' handler leaves the button alone.

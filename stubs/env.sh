@@ -6,6 +6,7 @@ mkdir -p "$RUN/registry" "$RUN/home"
 [ -f "$RUN/relay" ] || echo 1 > "$RUN/relay"
 export PATH="$stubs/bin:$PATH"
 export LD_LIBRARY_PATH="$stubs/out${LD_LIBRARY_PATH:+:$LD_LIBRARY_PATH}"
-export LD_PRELOAD="$stubs/out/libtimerboard.so"
+# Mono's own config maps kernel32.dll onto the runtime itself, so that stand-in is preloaded.
+export LD_PRELOAD="$stubs/out/libtimerboard.so:$stubs/out/libkernel32.so"
 export MONO_REGISTRY_PATH="$RUN/registry" HOME="$RUN/home" MONO_IOMAP=all
 export TIMERBOARD_RELAY="${TIMERBOARD_RELAY:-$RUN/relay}" SHUTDOWN_LOG="${SHUTDOWN_LOG:-$RUN/shutdown.log}"
