@@ -360,6 +360,7 @@ Partial Public Class frm_AutoShutdown
         End With
 
         lbl_AppEnable.Text = IIf(AppEnabled = "YES", "Y", "N")
+        btn_adminlock.Visible = AppEnabled <> "YES"
         lbl_ShopName.Text = AppShopName
         If AppUsePcName = "YES" Then
             lbl_PcName.Text = System.Environment.MachineName

@@ -87,7 +87,6 @@ Partial Public Class frm_Setting
             txt_adminpassword.Text = .AppAdminPassword
             txt_adminrepassword.Text = .AppAdminPassword
             cb_enable.Text = .AppEnabled
-            cb_DeviceDetection.Text = .AppDeviceDetection
             cb_runonstartup.Checked = .AppRunOnStartup = "YES"
             cb_services.Checked = .AppServices = "YES"
             cb_securefolder.Checked = .AppSecureFolder = "YES"
@@ -155,6 +154,8 @@ Partial Public Class frm_Setting
             cb_NIAUEnable.Checked = .AppNIAUEnable = "YES"
             n_NIAU_ShutDownTime.Value = .AppNIAUShutDownTime
             cb_NAAutoMuteAudio.Checked = .AppAUMuteAudio = "YES"
+            ' Last, so that the device's rules for the groups above stand.
+            cb_DeviceDetection.Text = .AppDeviceDetection
         End With
     End Sub
 

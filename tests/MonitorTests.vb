@@ -22,6 +22,7 @@ Public Class MonitorTests
         Assert.True(main.Visible)
         Assert.True(main.TopMost)
         Assert.False(main.btn_setting.Visible)
+        Assert.False(main.btn_adminlock.Visible)
         Assert.True(main.ShutdownTimer.Enabled)
         Dim before As String = ShutdownLog()
         Tick(main.ShutdownTimer, 19)
