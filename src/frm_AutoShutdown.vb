@@ -260,6 +260,8 @@ Partial Public Class frm_AutoShutdown
     End Function
 
     Private Const RunKey As String = "HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows\CurrentVersion\Run"
+    Public Const DravinorKey As String = "HKEY_LOCAL_MACHINE\SOFTWARE\DRAVINOR"
+    Public Const PersonalizationKey As String = "HKEY_LOCAL_MACHINE\SOFTWARE\SystemHostProtocol\SystemPersonalization"
     Public Const PoliciesKey As String = "HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Policies\"
     Dim NotiMessage As String
 
@@ -291,8 +293,8 @@ Partial Public Class frm_AutoShutdown
     ''' settings window calls it again after a save.
     ''' </summary>
     Public Sub Load_Settings()
-        Const k As String = "HKEY_LOCAL_MACHINE\SOFTWARE\DRAVINOR"
-        Const s As String = "HKEY_LOCAL_MACHINE\SOFTWARE\SystemHostProtocol\SystemPersonalization"
+        Const k As String = DravinorKey
+        Const s As String = PersonalizationKey
         With My.Computer.Registry
             AppBackground = .GetValue(k, "AppBackground", "")
             AppShutDownTime = Number(.GetValue(k, "AppShutDownTime", Nothing), "60", AppShutDownTimeTEST)

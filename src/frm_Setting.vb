@@ -174,8 +174,8 @@ Partial Public Class frm_Setting
             MsgBox("Password and Re-Password must be the same and must not be empty!", MsgBoxStyle.Exclamation, "Setting")
             Exit Sub
         End If
-        Const k As String = "HKEY_LOCAL_MACHINE\SOFTWARE\DRAVINOR"
-        Const s As String = "HKEY_LOCAL_MACHINE\SOFTWARE\SystemHostProtocol\SystemPersonalization"
+        Const k As String = frm_AutoShutdown.DravinorKey
+        Const s As String = frm_AutoShutdown.PersonalizationKey
         With My.Computer.Registry
             .SetValue(k, "AppAdminPassword", txt_adminpassword.Text)
             .SetValue(s, "Delbane", cb_enable.Text)
