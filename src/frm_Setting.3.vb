@@ -69,8 +69,8 @@ Partial Public Class frm_Setting
         noti_sheduler()
         ' These defaults are loaded even when the limit check below rejects the add. The default
         ' window starts later in the day than it ends.
-        dp_noti1from.Text = "10:00 pm"
-        dp_noti1to.Text = "7:00 am"
+        dp_noti1from.Value = Today.AddHours(22)
+        dp_noti1to.Value = Today.AddHours(7)
         txt_message.Text = "Sorry, We are already closed !"
         ' At most three schedules are kept. The editor opens only while fewer than three rows
         ' exist.

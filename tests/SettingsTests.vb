@@ -52,7 +52,14 @@ Public Class SettingsTests
         settings.txt_AppBannerMsg2.Text = "DROP A COIN"
         settings.n_shutdowntime.Value = 45
         settings.cb_noti1_enable.Checked = True
-        settings.dg_1.Rows.Add("MonFri", "22:00:00", "07:00:00", "Closed")
+        settings.btn_add.PerformClick()
+        Assert.True(settings.gb_scheduler.Visible)
+        Assert.Equal("Sorry, We are already closed !", settings.txt_message.Text)
+        settings.cb_mon.Checked = True
+        settings.cb_fri.Checked = True
+        settings.btn_insert.PerformClick()
+        Assert.Equal("22:00:00", settings.dg_1.Rows(0).Cells(1).Value)
+        Assert.Equal("07:00:00", settings.dg_1.Rows(0).Cells(2).Value)
         settings.txt_adminpassword.Text = "secret"
         settings.txt_adminrepassword.Text = "secret"
         settings.cb_enable.Text = "YES"
@@ -61,6 +68,7 @@ Public Class SettingsTests
         Assert.Equal("CORNER NET", main.lbl_ShopName.Text)
         Assert.Equal("DROP A COIN", main.lbl_banner2.Text)
         Assert.Equal("YES", Registry.GetValue(Personalization, "Delbane", Nothing))
+        Assert.Equal("MonFri", Registry.GetValue(Dravinor, "AppNoti1Sched1", Nothing))
         Assert.Equal("", Registry.GetValue(Dravinor, "AppNoti1Sched2", Nothing))
 
         main = Restart()
@@ -71,7 +79,7 @@ Public Class SettingsTests
         Assert.True(settings.cb_noti1_enable.Checked)
         Assert.Equal(1, settings.dg_1.Rows.Count)
         Assert.Equal("07:00:00", settings.dg_1.Rows(0).Cells(2).Value)
-        Assert.Equal("Closed", settings.dg_1.Rows(0).Cells(3).Value)
+        Assert.Equal("Sorry, We are already closed !", settings.dg_1.Rows(0).Cells(3).Value)
         Assert.Equal("secret", main.AppAdminPassword)
     End Sub
 
