@@ -149,7 +149,9 @@ Partial Public Class frm_AutoShutdown
                             fs.Close()
                         End If
                         ' The label holds the running count and the file is only overwritten with
-                        ' it. An empty label counts as 0.
+                        ' it. An empty label counts as 0, and "Err" from a failed write takes the
+                        ' count back from the file.
+                        If lbl_coincount.Text = "Err" Then lbl_coincount.Text = Val(System.IO.File.ReadAllText(AppCoinCounterPath))
                         SaveAdd = IIf(lbl_coincount.Text = "", 0, lbl_coincount.Text)
                         System.IO.File.WriteAllText(AppCoinCounterPath, SaveAdd + 1)
                         lbl_coincount.Text = SaveAdd + 1
@@ -165,6 +167,7 @@ Partial Public Class frm_AutoShutdown
                             + (System.Environment.MachineName + ".txt"))))
                             fss.Close()
                         End If
+                        If lbl_coincount.Text = "Err" Then lbl_coincount.Text = Val(System.IO.File.ReadAllText(AppCoinCounterPath + "\" + System.Environment.MachineName + ".txt"))
                         SaveNew = IIf(lbl_coincount.Text = "", 0, lbl_coincount.Text)
                         System.IO.File.WriteAllText("" + (AppCoinCounterPath + ("\" _
                         + (System.Environment.MachineName + ".txt"))), SaveNew + 1)

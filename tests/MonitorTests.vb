@@ -34,7 +34,8 @@ Public Class MonitorTests
 
     <Fact>
     Public Sub CoinsAdded_UnlockAndStartTheCoinCounter()
-        Dim coins As String = IO.Path.GetTempFileName()
+        Dim folder As String = IO.Directory.CreateDirectory(IO.Path.Combine(IO.Path.GetTempPath(), IO.Path.GetRandomFileName())).FullName
+        Dim coins As String = IO.Path.Combine(folder, "coins.txt")
         Dim main As frm_AutoShutdown = StartOnCom1("AppCoinCounterEnable=YES", "AppCoinMinRate=1", "AppCoinCounterPath=" & coins)
         Relay("0")
         Tick(main.LoopTimer)
@@ -49,6 +50,13 @@ Public Class MonitorTests
         Assert.True(main.CoinCounter.Enabled)
         Tick(main.CoinCounter, 60)
         Assert.Equal("1", IO.File.ReadAllText(coins))
+        ' A coin whose write fails, its folder gone for a while, shows Err; the next counts on from the file.
+        IO.Directory.Move(folder, folder & ".away")
+        Tick(main.CoinCounter, 60)
+        Assert.Equal("Err", main.lbl_coincount.Text)
+        IO.Directory.Move(folder & ".away", folder)
+        Tick(main.CoinCounter, 60)
+        Assert.Equal("2", IO.File.ReadAllText(coins))
 
         Relay("0")
         Tick(main.LoopTimer)
