@@ -208,18 +208,22 @@ Partial Public Class frm_AutoShutdown
             End If
             'This below is progress bar timer
             If AppTimerbarEnable = "YES" And AppAutoShutdown = "YES" Then
-                ' Both bars show the same value, which falls by one each tick.
-                pbr_1.Value = progval
-
+                ' Both bars show the same value, which falls by one each tick. It is kept inside
+                ' the bars' range before it is shown, as a ProgressBar throws outside it.
                 If progval > pbr_1.Maximum Then
                     progval = pbr_1.Maximum
                 End If
+                If progval < pbr_1.Minimum Then
+                    progval = pbr_1.Minimum
+                End If
 
-                pbr_2.Value = progval
+                pbr_1.Value = progval
 
                 If progval > pbr_2.Maximum Then
                     progval = pbr_2.Maximum
                 End If
+
+                pbr_2.Value = progval
                 progval = progval - 1
             End If
             'This below is for the admin login

@@ -16,8 +16,8 @@ Public Class LockScreenTests
         Marshal.FreeHGlobal(info)
     End Sub
 
-    Private Function Locked() As frm_AutoShutdown
-        Dim main As frm_AutoShutdown = Start("Delbane=YES", "NoitcetedEcived=COM1", "AppShowLockScreen=YES", "AppAutoShutdown=YES")
+    Private Function Locked(ByVal ParamArray settings() As String) As frm_AutoShutdown
+        Dim main As frm_AutoShutdown = Start(New String() {"Delbane=YES", "NoitcetedEcived=COM1", "AppShowLockScreen=YES", "AppAutoShutdown=YES"}.Concat(settings).ToArray())
         Relay("0")
         Tick(main.LoopTimer)
         Return main
@@ -54,6 +54,15 @@ Public Class LockScreenTests
         Assert.True(main.ShutdownTimer.Enabled)
         Tick(main.ShutdownTimer)
         Assert.Equal("Admin Login timeout in: 14", main.lbl_banner2.Text)
+    End Sub
+
+    <Fact>
+    Public Sub ShutdownTimeZero_TheTimerBarsStopAtZeroAndTheLoginTimeoutStillCounts()
+        Dim main As frm_AutoShutdown = Locked("AppShutDownTime=0")
+        KeyUpInHook(Keys.Home)
+        Tick(main.ShutdownTimer, 3)
+        Assert.Equal("Admin Login timeout in: 12", main.lbl_banner2.Text)
+        Assert.Equal(0, main.pbr_1.Value)
     End Sub
 
     <Fact>
