@@ -181,9 +181,9 @@ Partial Public Class frm_AutoShutdown
     Private AdminLoginTimer As Integer
     Public AppVersion As String
 
-    Private Declare Function BlockInput Lib "user32" (ByVal fBlock As Long) As Long
+    Private Declare Function BlockInput Lib "user32" (ByVal fBlock As Integer) As Integer
 
-    Private Declare Sub keybd_event Lib "user32" (ByVal bVk As Byte, ByVal bScan As Byte, ByVal dwFlags As Long, ByVal dwExtraInfo As Long)
+    Private Declare Sub keybd_event Lib "user32" (ByVal bVk As Byte, ByVal bScan As Byte, ByVal dwFlags As Integer, ByVal dwExtraInfo As IntPtr)
 
     <DllImport("user32.dll", EntryPoint:="GetLastInputInfo")> _
     Public Shared Function GetLastInputInfo(ByRef plii As LASTINPUTINFO) As Boolean

@@ -10,9 +10,9 @@
 
 typedef struct { uint32_t cbSize; uint32_t dwTime; } LASTINPUTINFO;
 
-long BlockInput(long block) { (void)block; return 1; }
+int BlockInput(int block) { (void)block; return 1; }
 
-void keybd_event(uint8_t vk, uint8_t scan, long flags, long extra) { (void)vk; (void)scan; (void)flags; (void)extra; }
+void keybd_event(uint8_t vk, uint8_t scan, uint32_t flags, uintptr_t extra) { (void)vk; (void)scan; (void)flags; (void)extra; }
 
 int SendMessageA(int hwnd, int msg, int wparam, int lparam) { (void)hwnd; (void)msg; (void)wparam; (void)lparam; return 0; }
 
