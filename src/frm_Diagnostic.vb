@@ -144,9 +144,9 @@ Public Class frm_Diagnostic
         ' "Unknown" is the device-failure marker set by Device_Test. COM1 is only opened once the
         ' device test passes, and is closed otherwise.
         If lbl_status1.Text <> "Unknown" Then
-            spCheck1()
             txt_err2.Text = ""
             txt_sol2.Text = ""
+            spCheck1()
 
             Try
                 If spObj3.IsOpen = True Then
@@ -209,8 +209,12 @@ Public Class frm_Diagnostic
             spClose1()
         End If
 
-        tm_test.Interval = 1000
-        tm_test.Start()
+        ' A port that could not be opened keeps its error on screen: the test stays stopped, as
+        ' the port's Catch left it.
+        If spObj3.IsOpen Or lbl_status1.Text = "Unknown" Then
+            tm_test.Interval = 1000
+            tm_test.Start()
+        End If
 
 
     End Sub
@@ -230,7 +234,7 @@ Public Class frm_Diagnostic
             End Try
             Shell("C:\WINDOWS\system32\mmc.exe C:\WINDOWS\system32\devmgmt.msc")
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Device Manager")
         End Try
     End Sub
 
