@@ -98,6 +98,7 @@ Partial Public Class frm_AutoShutdown
                 ' just below it.
                 Dim graphics As Graphics = lbl_ShopName.CreateGraphics()
                 lbl_ShopName.Height = CInt(graphics.MeasureString(lbl_ShopName.Text, lbl_ShopName.Font).Height)
+                graphics.Dispose()
 
                 ' The PC name overlaps the shop name by 10 pixels. For example, shop name Top 20
                 ' and Height 80 put the PC name at Top 90.
@@ -109,6 +110,7 @@ Partial Public Class frm_AutoShutdown
                 End Try
                 Dim g As Graphics = lbl_PcName.CreateGraphics()
                 lbl_PcName.Height = CInt(g.MeasureString(lbl_PcName.Text, lbl_PcName.Font).Height)
+                g.Dispose()
 
                 Me.ShowInTaskbar = False
                 Me.Show()
@@ -197,6 +199,7 @@ Partial Public Class frm_AutoShutdown
 
             Try
 
+                If pb_1.Image IsNot Nothing Then pb_1.Image.Dispose()
                 If AppAdvBackground = "NO" Then
 
                     Dim file2 As New IO.FileInfo(AppBackground)
@@ -255,6 +258,7 @@ Partial Public Class frm_AutoShutdown
             End Try
             Dim graphics2 As Graphics = lbl_ShopName.CreateGraphics()
             lbl_ShopName.Height = CInt(graphics2.MeasureString(lbl_ShopName.Text, lbl_ShopName.Font).Height)
+            graphics2.Dispose()
 
             lbl_PcName.Top = lbl_ShopName.Top + (lbl_ShopName.Height - 10)
             Try
@@ -264,6 +268,7 @@ Partial Public Class frm_AutoShutdown
             End Try
             Dim graphics3 As Graphics = lbl_PcName.CreateGraphics()
             lbl_PcName.Height = CInt(graphics3.MeasureString(lbl_PcName.Text, lbl_PcName.Font).Height)
+            graphics3.Dispose()
 
             Me.Enabled = True
             Me.CenterToScreen()
@@ -427,6 +432,7 @@ Partial Public Class frm_AutoShutdown
 
             Try
 
+                If pb_1.Image IsNot Nothing Then pb_1.Image.Dispose()
                 If frm_Setting.cb_AdvBackground.CheckState = CheckState.Unchecked Then
 
                     Dim file3 As New IO.FileInfo(frm_Setting.txt_AppBackground.Text)
@@ -478,6 +484,7 @@ Partial Public Class frm_AutoShutdown
             End Try
             Dim graphics As Graphics = lbl_ShopName.CreateGraphics()
             lbl_ShopName.Height = CInt(graphics.MeasureString(lbl_ShopName.Text, lbl_ShopName.Font).Height)
+            graphics.Dispose()
 
 
             lbl_PcName.Top = lbl_ShopName.Top + (lbl_ShopName.Height - 10)
@@ -488,6 +495,7 @@ Partial Public Class frm_AutoShutdown
             End Try
             Dim g As Graphics = lbl_PcName.CreateGraphics()
             lbl_PcName.Height = CInt(g.MeasureString(lbl_PcName.Text, lbl_PcName.Font).Height)
+            g.Dispose()
 
             Me.CenterToScreen()
             Me.WindowState = FormWindowState.Maximized

@@ -9,6 +9,7 @@ Partial Public Class frm_AutoShutdown
         Try
             Dim fileInfo As FileInfo
             Dim files As Long
+            If pb_1.Image IsNot Nothing Then pb_1.Image.Dispose()
             If AppAdvBackground = "NO" Then
                 fileInfo = New FileInfo(AppBackground)
                 files = fileInfo.Length
@@ -63,6 +64,7 @@ Partial Public Class frm_AutoShutdown
             ' The label height is fitted to the measured text, so the PC name below moves with the
             ' font size.
             lbl_ShopName.Height = LbsNew.MeasureString(lbl_ShopName.Text, lbl_ShopName.Font).Height
+            LbsNew.Dispose()
             ' The PC name sits 10 px higher than the shop name's bottom edge, so the two labels
             ' overlap slightly.
             lbl_PcName.Top = lbl_ShopName.Top + (lbl_ShopName.Height - 10)
@@ -73,6 +75,7 @@ Partial Public Class frm_AutoShutdown
             End Try
             g = lbl_PcName.CreateGraphics
             lbl_PcName.Height = g.MeasureString(lbl_PcName.Text, lbl_PcName.Font).Height
+            g.Dispose()
             ' Reparenting to the picture box makes transparent label and button backgrounds show
             ' the image instead of the form.
             lbl_banner1.Parent = pb_1
