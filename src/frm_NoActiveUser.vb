@@ -26,9 +26,13 @@ Public Class frm_NoActiveUser
                 Try
                     Dim Proacsps() As System.Diagnostics.Process = System.Diagnostics.Process.GetProcesses
                     For Each proc As Process In Proacsps
-                        If proc.MainWindowTitle.ToUpper.Contains("AUTO CLICKER") Or proc.MainWindowTitle.ToUpper.Contains("AUTOCLICKER") Or proc.MainWindowTitle.ToUpper.Contains("AUTO-CLICKER") Then
-                            proc.Kill()
-                        End If
+                        ' A process that exits or refuses to end is passed over, and the scan goes on.
+                        Try
+                            If proc.MainWindowTitle.ToUpper.Contains("AUTO CLICKER") Or proc.MainWindowTitle.ToUpper.Contains("AUTOCLICKER") Or proc.MainWindowTitle.ToUpper.Contains("AUTO-CLICKER") Then
+                                proc.Kill()
+                            End If
+                        Catch ex As Exception
+                        End Try
                     Next
                 Catch ex As Exception
                 End Try
