@@ -4,13 +4,13 @@ Public Class frm_Diagnostic
 
     Public Declare Ansi Function snd Lib "user32" Alias "SendMessageA" (ByVal hwnd As Integer, ByVal wMsg As Integer, ByVal wParam As Integer, ByVal lParam As Integer) As Integer
 
-    Private Sub frm_ConTest_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub frm_Diagnostic_FormClosed(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
         spClose1()
         frm_Setting.Enabled = True
         frm_Setting.Focus()
     End Sub
 
-    Private Sub frm_ConTest_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frm_Diagnostic_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         frm_Setting.spClose1()
         tm_test.Interval = 1000
         tm_test.Start()

@@ -41,7 +41,7 @@ Partial Public Class frm_Setting
     End Sub
 
     ' Desktop Background Traditional
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Background.Click
+    Private Sub btn_Background_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_Background.Click
         Try
             ' Traditional mode takes a single JPG file. Diskless mode takes a folder, so the size
             ' check only applies here.
@@ -376,7 +376,7 @@ Partial Public Class frm_Setting
         End If
     End Sub
 
-    Private Sub txt_adminrepassword_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_adminrepassword.Leave
+    Private Sub txt_adminrepassword_Leave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txt_adminrepassword.Leave
         If InStr(txt_adminrepassword.Text, " ") > 0 Then
             MsgBox("Space is not allowed in password!", MsgBoxStyle.Exclamation)
             txt_adminrepassword.Text = ""
@@ -431,7 +431,7 @@ Partial Public Class frm_Setting
         frm_ClosedSecurity.Show()
     End Sub
 
-    Private Sub bnt_fontSN_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnt_fontSN.Click
+    Private Sub bnt_fontSN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnt_fontSN.Click
         ' The font is kept as separate name, size and style values, so it can be rebuilt without
         ' keeping the Font object.
         If FontDialog1.ShowDialog(Me) = DialogResult.OK Then
@@ -444,7 +444,7 @@ Partial Public Class frm_Setting
         End If
     End Sub
 
-    Private Sub bnt_fontPN_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnt_fontPN.Click
+    Private Sub bnt_fontPN_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles bnt_fontPN.Click
         If FontDialog2.ShowDialog(Me) = DialogResult.OK Then
             PNfname = FontDialog2.Font.Name
             PNfsize = FontDialog2.Font.Size
@@ -455,7 +455,7 @@ Partial Public Class frm_Setting
         End If
     End Sub
 
-    Private Sub btn_LSPreview_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_LSPreview.Click
+    Private Sub btn_LSPreview_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_LSPreview.Click
         frm_AutoShutdown.Lockscreen_Preview()
     End Sub
 

@@ -9,10 +9,9 @@ Public Class frm_SettingSecutiry
     End Sub
 
     ''' <summary>
-    ''' Handles KeyUp despite its name, so Enter is seen after the key is released; Enter and the OK
-    ''' button both go through login.
+    ''' Enter is seen after the key is released; Enter and the OK button both go through login.
     ''' </summary>
-    Private Sub txt_password_KeyPress(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txt_password.KeyUp
+    Private Sub txt_password_KeyUp(sender As Object, e As System.Windows.Forms.KeyEventArgs) Handles txt_password.KeyUp
         If e.KeyCode = Keys.Enter Then login()
     End Sub
     Private Sub frm_SettingSecutiry_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
@@ -100,7 +99,7 @@ Public Class frm_SettingSecutiry
         End If
     End Sub
 
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles btn_restart.Click
+    Private Sub btn_restart_Click(sender As System.Object, e As System.EventArgs) Handles btn_restart.Click
         Dim washa As MsgBoxResult = MsgBox("Are you sure you want to restart your computer now?", MsgBoxStyle.OkCancel)
         If washa = MsgBoxResult.Ok Then
             System.Diagnostics.Process.Start("shutdown", "-r -f -t 00")
