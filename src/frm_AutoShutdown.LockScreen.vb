@@ -204,9 +204,9 @@ Partial Public Class frm_AutoShutdown
 
                     Dim file2 As New IO.FileInfo(AppBackground)
                     Dim fileSize2 As Long = file2.Length
-                    ' VB converts the string to a number here. A file over 100,000,000 bytes
-                    ' leaves the background empty instead of being loaded.
-                    If fileSize2 > "100000000" Then
+                    ' A file over 100,000,000 bytes leaves the background empty instead of being
+                    ' loaded.
+                    If fileSize2 > 100000000 Then
                         pb_1.Image = Nothing
                     Else
                         pb_1.Image = Image.FromFile(AppBackground)
@@ -223,7 +223,7 @@ Partial Public Class frm_AutoShutdown
                         ' image.
                         Dim file5 As New IO.FileInfo("" + AppBackground + "\" + System.Environment.MachineName + ".jpg")
                         Dim fileSize5 As Long = file5.Length
-                        If fileSize5 > "100000000" Then
+                        If fileSize5 > 100000000 Then
                             pb_1.Image = Nothing
                         Else
                             pb_1.Image = Image.FromFile("" + AppBackground + "\" + System.Environment.MachineName + ".jpg")
@@ -234,7 +234,7 @@ Partial Public Class frm_AutoShutdown
 
                         Dim file5 As New IO.FileInfo("" + AppBackground + "\" + System.Environment.MachineName + ".gif")
                         Dim fileSize5 As Long = file5.Length
-                        If fileSize5 > "100000000" Then
+                        If fileSize5 > 100000000 Then
                             pb_1.Image = Nothing
                         Else
                             pb_1.Image = Image.FromFile("" + AppBackground + "\" + System.Environment.MachineName + ".gif")
@@ -437,7 +437,7 @@ Partial Public Class frm_AutoShutdown
 
                     Dim file3 As New IO.FileInfo(frm_Setting.txt_AppBackground.Text)
                     Dim fileSize3 As Long = file3.Length
-                    If fileSize3 > "100000000" Then
+                    If fileSize3 > 100000000 Then
                         pb_1.Image = Nothing
                     Else
                         pb_1.Image = Image.FromFile(frm_Setting.txt_AppBackground.Text)
@@ -450,7 +450,7 @@ Partial Public Class frm_AutoShutdown
 
                         Dim file5 As New IO.FileInfo("" + frm_Setting.txt_AppBackground.Text + "\" + System.Environment.MachineName + ".jpg")
                         Dim fileSize5 As Long = file5.Length
-                        If fileSize5 > "100000000" Then
+                        If fileSize5 > 100000000 Then
                             pb_1.Image = Nothing
                         Else
                             pb_1.Image = Image.FromFile("" + frm_Setting.txt_AppBackground.Text + "\" + System.Environment.MachineName + ".jpg")
@@ -461,7 +461,7 @@ Partial Public Class frm_AutoShutdown
 
                         Dim file5 As New IO.FileInfo("" + frm_Setting.txt_AppBackground.Text + "\" + System.Environment.MachineName + ".gif")
                         Dim fileSize5 As Long = file5.Length
-                        If fileSize5 > "100000000" Then
+                        If fileSize5 > 100000000 Then
                             pb_1.Image = Nothing
                         Else
                             pb_1.Image = Image.FromFile("" + frm_Setting.txt_AppBackground.Text + "\" + System.Environment.MachineName + ".gif")

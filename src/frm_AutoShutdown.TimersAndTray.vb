@@ -15,7 +15,7 @@ Partial Public Class frm_AutoShutdown
                 files = fileInfo.Length
                 ' The size limit is 100,000,000 bytes. A larger file leaves the background blank
                 ' rather than being loaded.
-                If files > "100000000" Then
+                If files > 100000000 Then
                     pb_1.Image = Nothing
                 Else
                     pb_1.Image = Image.FromFile(AppBackground)
@@ -30,7 +30,7 @@ Partial Public Class frm_AutoShutdown
                     + (System.Environment.MachineName + ".jpg"))))
                     Dim file2s As Long
                     file2s = file2.Length
-                    If file2s > "100000000" Then
+                    If file2s > 100000000 Then
                         pb_1.Image = Nothing
                     Else
                         pb_1.Image = Image.FromFile("" + (AppBackground + ("\" _
@@ -45,7 +45,7 @@ Partial Public Class frm_AutoShutdown
                     + (System.Environment.MachineName + ".gif"))))
                     Dim file3s As Long
                     file3s = file3.Length
-                    If file3s > "100000000" Then
+                    If file3s > 100000000 Then
                         pb_1.Image = Nothing
                     Else
                         pb_1.Image = Image.FromFile("" + (AppBackground + ("\" _
@@ -118,7 +118,7 @@ Partial Public Class frm_AutoShutdown
             ' enabled).
             If AppNAUEnable = "YES" Or AppNIAUEnable = "YES" And AppEnabled = "YES" Then
                 NAUActivate = True
-                MKidletime = "0"
+                MKidletime = 0
                 Call My.Forms.frm_NoActiveUser.Close()
             End If
             Call My.Forms.frm_SettingSecutiry.Close()
@@ -197,7 +197,7 @@ Partial Public Class frm_AutoShutdown
         Try
             If AppAutoShutdown = "YES" Then
                 lbl_ShutdownTimer.Text = CDbl(lbl_ShutdownTimer.Text) - 1
-                If CDbl(lbl_ShutdownTimer.Text) = "0" Then
+                If CDbl(lbl_ShutdownTimer.Text) = 0 Then
                     ShutdownTimer.Stop()
                     If ComError = True Then
                         ' shutdown -s -f -t 00 powers off at once and force-closes running
@@ -237,7 +237,7 @@ Partial Public Class frm_AutoShutdown
                 Dim Die As String
                 Die = AdminLoginTimer.ToString()
                 lbl_banner2.Text = "Admin Login timeout in: " & Die & ""
-                If AdminLoginTimer = "0" Then
+                If AdminLoginTimer = 0 Then
                     AdminLogin = False
                     AdminLoginTimer = 15
                     txt_lockpass.Visible = False
@@ -256,13 +256,13 @@ Partial Public Class frm_AutoShutdown
                         ' are reached.
                         If Opacity <= 1 And LSAnimation = False Then
                             Opacity = Opacity - 0.1
-                            If Opacity = "0" Then
+                            If Opacity = 0 Then
                                 LSAnimation = True
                             End If
                         End If
                         If Opacity >= 0 And LSAnimation = True Then
                             Opacity = Opacity + 0.1
-                            If Opacity = "1" Then
+                            If Opacity = 1 Then
                                 LSAnimation = False
                             End If
                         End If
@@ -336,7 +336,7 @@ Partial Public Class frm_AutoShutdown
     Private Sub btn_setting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_setting.Click
         If AppNAUEnable = "YES" Or AppNIAUEnable = "YES" And AppEnabled = "YES" Then
             NAUActivate = True
-            MKidletime = "0"
+            MKidletime = 0
         End If
         LoopTimer.Stop()
         ' Disables the lock screen while the settings form is open, so it takes no input.

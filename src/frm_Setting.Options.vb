@@ -29,7 +29,7 @@ Partial Public Class frm_Setting
                     ' Idle state is reset before the loop resumes, so an idle count from before
                     ' the settings change is not carried over.
                     frm_AutoShutdown.NAUActivate = False
-                    frm_AutoShutdown.MKidletime = "0"
+                    frm_AutoShutdown.MKidletime = 0
                 End If
                 ' The loop restarts 3000 ms (3 s) after the window closes.
                 frm_AutoShutdown.LoopTimer.Interval = 3000
@@ -51,16 +51,15 @@ Partial Public Class frm_Setting
                     opf.Filter = "*.jpg;*.jpeg*|*.jpg;*.jpeg*"
                     opf.Title = "Select file"
                     If opf.ShowDialog = DialogResult.OK Then
-                        opf.RestoreDirectory = ("True")
+                        opf.RestoreDirectory = True
                         txt_AppBackground.Text = opf.FileName
                         Dim f As System.IO.FileInfo
                         f = New System.IO.FileInfo(txt_AppBackground.Text)
                         Dim size As Int64
                         size = f.Length
-                        ' VB converts the string to a number for this comparison. 100000000 bytes
-                        ' is the 100MB in the message, so a file of exactly 100,000,000 bytes is
-                        ' accepted.
-                        If size > "100000000" Then
+                        ' 100000000 bytes is the 100MB in the message, so a file of exactly
+                        ' 100,000,000 bytes is accepted.
+                        If size > 100000000 Then
                             MsgBox("The wallpaper you have selected is too large. The maximum size is 100MB.", MsgBoxStyle.Exclamation, "Background")
                             txt_AppBackground.Text = ""
 
@@ -404,7 +403,7 @@ Partial Public Class frm_Setting
                     f = New System.IO.FileInfo(txt_AppBackground.Text)
                     Dim size As Int64
                     size = f.Length
-                    If size > "100000000" Then
+                    If size > 100000000 Then
                         MsgBox("" & _
                                "The wallpaper you have selected is too large. The maximum size is 100MB." & vbCrLf & vbCrLf & _
                                "Please make sure to use a correct wallpaper base on your computer and monitor specification.", MsgBoxStyle.Exclamation, "Background")
@@ -535,14 +534,14 @@ Partial Public Class frm_Setting
         ' Values below 15 reset to 60 and return focus. 15 itself is accepted.
         If n_shutdowntime.Value < 15 Then
             MsgBox("Shutdown timer must be greater than 15 sec!", MsgBoxStyle.Exclamation)
-            n_shutdowntime.Value = "60"
+            n_shutdowntime.Value = 60
             n_shutdowntime.Focus()
         End If
     End Sub
     Private Sub n_noti1_shutdowntime_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles n_noti1_shutdowntime.Leave
         If n_noti1_shutdowntime.Value < 15 Then
             MsgBox("Notification Shutdown timer must be greater than 15 sec!", MsgBoxStyle.Exclamation)
-            n_noti1_shutdowntime.Value = "60"
+            n_noti1_shutdowntime.Value = 60
             n_noti1_shutdowntime.Focus()
         End If
     End Sub
@@ -550,7 +549,7 @@ Partial Public Class frm_Setting
         ' Zero or less resets to 5 minutes, so the rate is always positive.
         If n_AppCoinMinRate.Value <= 0 Then
             MsgBox("Minute rate must be greater than 0 in Coin Counter!", MsgBoxStyle.Exclamation)
-            n_AppCoinMinRate.Value = "5"
+            n_AppCoinMinRate.Value = 5
             n_AppCoinMinRate.Focus()
         End If
     End Sub
@@ -558,7 +557,7 @@ Partial Public Class frm_Setting
         ' Below 15 resets to 30, unlike the other timers, which reset to 60.
         If n_NAU_ShutDownTime.Value < 15 Then
             MsgBox("No Active user Shutdown timer must be greater than 15 sec!", MsgBoxStyle.Exclamation)
-            n_NAU_ShutDownTime.Value = "30"
+            n_NAU_ShutDownTime.Value = 30
             n_NAU_ShutDownTime.Focus()
         End If
     End Sub
@@ -567,7 +566,7 @@ Partial Public Class frm_Setting
         ' This timer has a higher floor: values below 60 reset to 60.
         If n_NIAU_ShutDownTime.Value < 60 Then
             MsgBox("Unusual kboard and mouse activity Shutdown timer must be greater than 60 sec!", MsgBoxStyle.Exclamation)
-            n_NIAU_ShutDownTime.Value = "60"
+            n_NIAU_ShutDownTime.Value = 60
             n_NIAU_ShutDownTime.Focus()
 
         End If

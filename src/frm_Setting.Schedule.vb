@@ -12,8 +12,7 @@ Partial Public Class frm_Setting
 
     ''' <summary>
     ''' The port choice gates the shutdown, notice and coin-counter options. With "NONE", every
-    ''' dependent control is disabled. With any other port, each group box follows its own checkbox,
-    ''' where CheckState 1 means Checked.
+    ''' dependent control is disabled. With any other port, each group box follows its own checkbox.
     ''' </summary>
     Private Sub cb_DeviceDetection_SelectedValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cb_DeviceDetection.SelectedValueChanged
 
@@ -22,13 +21,13 @@ Partial Public Class frm_Setting
             cb_noti1_enable.Enabled = True
             cb_coincounter.Enabled = True
 
-            If cb_coincounter.CheckState = 1 Then
+            If cb_coincounter.CheckState = CheckState.Checked Then
                 gb_Coincounter.Enabled = True
             Else
                 gb_Coincounter.Enabled = False
             End If
 
-            If cb_noti1_enable.CheckState = 1 Then
+            If cb_noti1_enable.CheckState = CheckState.Checked Then
                 gb_noti1.Enabled = True
             Else
                 gb_noti1.Enabled = False
@@ -220,8 +219,8 @@ Partial Public Class frm_Setting
 
     Private Sub btn_insert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_insert.Click
 
-        ' CheckState 0 means Unchecked. A schedule with no day is refused before any row is added.
-        If cb_mon.CheckState = 0 And cb_tue.CheckState = 0 And cb_wed.CheckState = 0 And cb_thu.CheckState = 0 And cb_fri.CheckState = 0 And cb_sat.CheckState = 0 And cb_sun.CheckState = 0 Then
+        ' A schedule with no day is refused before any row is added.
+        If cb_mon.CheckState = CheckState.Unchecked And cb_tue.CheckState = CheckState.Unchecked And cb_wed.CheckState = CheckState.Unchecked And cb_thu.CheckState = CheckState.Unchecked And cb_fri.CheckState = CheckState.Unchecked And cb_sat.CheckState = CheckState.Unchecked And cb_sun.CheckState = CheckState.Unchecked Then
             MsgBox("Please check atleast one DAY in order to proceed!", MsgBoxStyle.Exclamation)
             Exit Sub
         End If
@@ -237,13 +236,13 @@ Partial Public Class frm_Setting
         aday5 = ""
         aday6 = ""
         aday7 = ""
-        If cb_mon.CheckState = 1 Then aday1 = "Mon"
-        If cb_tue.CheckState = 1 Then aday2 = "Tue"
-        If cb_wed.CheckState = 1 Then aday3 = "Wed"
-        If cb_thu.CheckState = 1 Then aday4 = "Thu"
-        If cb_fri.CheckState = 1 Then aday5 = "Fri"
-        If cb_sat.CheckState = 1 Then aday6 = "Sat"
-        If cb_sun.CheckState = 1 Then aday7 = "Sun"
+        If cb_mon.CheckState = CheckState.Checked Then aday1 = "Mon"
+        If cb_tue.CheckState = CheckState.Checked Then aday2 = "Tue"
+        If cb_wed.CheckState = CheckState.Checked Then aday3 = "Wed"
+        If cb_thu.CheckState = CheckState.Checked Then aday4 = "Thu"
+        If cb_fri.CheckState = CheckState.Checked Then aday5 = "Fri"
+        If cb_sat.CheckState = CheckState.Checked Then aday6 = "Sat"
+        If cb_sun.CheckState = CheckState.Checked Then aday7 = "Sun"
         ' Day names are joined without separators, always in Mon-to-Sun order. For example, Thu
         ' and Mon checked gives "MonThu". noti_sheduler finds days by substring match, so these
         ' exact three-letter names must be kept.
@@ -275,13 +274,13 @@ Partial Public Class frm_Setting
         cb_fri.Enabled = True
         cb_sat.Enabled = True
         cb_sun.Enabled = True
-        cb_mon.CheckState = 0
-        cb_tue.CheckState = 0
-        cb_wed.CheckState = 0
-        cb_thu.CheckState = 0
-        cb_fri.CheckState = 0
-        cb_sat.CheckState = 0
-        cb_sun.CheckState = 0
+        cb_mon.CheckState = CheckState.Unchecked
+        cb_tue.CheckState = CheckState.Unchecked
+        cb_wed.CheckState = CheckState.Unchecked
+        cb_thu.CheckState = CheckState.Unchecked
+        cb_fri.CheckState = CheckState.Unchecked
+        cb_sat.CheckState = CheckState.Unchecked
+        cb_sun.CheckState = CheckState.Unchecked
         dg_1.AutoResizeColumns()
         lbl_scount.Text = dg_1.Rows.Count
     End Sub
@@ -305,7 +304,7 @@ Partial Public Class frm_Setting
     Private Sub cb_NAUEnable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cb_NAUEnable.Click
         ' The explanation appears only when the box reads checked after the click. Unchecking
         ' shows nothing.
-        If cb_NAUEnable.CheckState = 1 Then
+        If cb_NAUEnable.CheckState = CheckState.Checked Then
             MsgBox("If there is no activity deteted within the set period of time, it will prompt a confirmation message for another 15 sec. before shutting down." & vbNewLine & vbNewLine &
                    "Note: Cancel Shutdown button is randomly displayed and it is only be accessible with mouse.", MsgBoxStyle.Information, "No active user Autoshutdown")
         End If
@@ -313,7 +312,7 @@ Partial Public Class frm_Setting
 
     Private Sub cb_NIAUEnable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cb_NIAUEnable.Click
         ' Same rule as above: the message is shown only when the box reads checked.
-        If cb_NIAUEnable.CheckState = 1 Then
+        If cb_NIAUEnable.CheckState = CheckState.Checked Then
             MsgBox("If there is unusual/strange mouse or keyboard activity within the set period of time, it will prompt a confirmation message for another 15 sec. before shutting down." & vbNewLine & vbNewLine &
                    "Autoshutdown is still working, even if:" & vbNewLine &
                    "1) The user run an Auto CLicker." & vbNewLine &
@@ -325,7 +324,7 @@ Partial Public Class frm_Setting
 
     Private Sub cb_ShowLockscreen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cb_ShowLockscreen.Click
         ' The unlock instructions are shown only when the option reads checked.
-        If cb_ShowLockscreen.CheckState = 1 Then
+        If cb_ShowLockscreen.CheckState = CheckState.Checked Then
             MsgBox("In order to Unlock the Screen upon Lock Screen just press the key on keyboard:" & vbNewLine &
                    "1) Ctrl + Alt + Delete" & vbNewLine &
                    "2) Esc" & vbNewLine &
