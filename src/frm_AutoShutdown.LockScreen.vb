@@ -202,11 +202,9 @@ Partial Public Class frm_AutoShutdown
                 If pb_1.Image IsNot Nothing Then pb_1.Image.Dispose()
                 If AppAdvBackground = "NO" Then
 
-                    Dim file2 As New IO.FileInfo(AppBackground)
-                    Dim fileSize2 As Long = file2.Length
                     ' A file over 100,000,000 bytes leaves the background empty instead of being
                     ' loaded.
-                    If fileSize2 > 100000000 Then
+                    If New IO.FileInfo(AppBackground).Length > 100000000 Then
                         pb_1.Image = Nothing
                     Else
                         pb_1.Image = Image.FromFile(AppBackground)
@@ -221,23 +219,19 @@ Partial Public Class frm_AutoShutdown
                         ' FileInfo.Length throws if the file is missing, so a missing .jpg falls
                         ' through to the .gif. If that fails too, the outer Catch clears the
                         ' image.
-                        Dim file5 As New IO.FileInfo("" + AppBackground + "\" + System.Environment.MachineName + ".jpg")
-                        Dim fileSize5 As Long = file5.Length
-                        If fileSize5 > 100000000 Then
+                        If New IO.FileInfo(AppBackground + "\" + System.Environment.MachineName + ".jpg").Length > 100000000 Then
                             pb_1.Image = Nothing
                         Else
-                            pb_1.Image = Image.FromFile("" + AppBackground + "\" + System.Environment.MachineName + ".jpg")
+                            pb_1.Image = Image.FromFile(AppBackground + "\" + System.Environment.MachineName + ".jpg")
                             pb_1.SizeMode = PictureBoxSizeMode.Zoom
                         End If
 
                     Catch ex As Exception
 
-                        Dim file5 As New IO.FileInfo("" + AppBackground + "\" + System.Environment.MachineName + ".gif")
-                        Dim fileSize5 As Long = file5.Length
-                        If fileSize5 > 100000000 Then
+                        If New IO.FileInfo(AppBackground + "\" + System.Environment.MachineName + ".gif").Length > 100000000 Then
                             pb_1.Image = Nothing
                         Else
-                            pb_1.Image = Image.FromFile("" + AppBackground + "\" + System.Environment.MachineName + ".gif")
+                            pb_1.Image = Image.FromFile(AppBackground + "\" + System.Environment.MachineName + ".gif")
                             pb_1.SizeMode = PictureBoxSizeMode.Zoom
                         End If
 
@@ -252,7 +246,7 @@ Partial Public Class frm_AutoShutdown
             Try
                 ' The normal window uses fixed sizes 48 and 28, not the configured sizes used on
                 ' the lock screen.
-                lbl_ShopName.Font = New Font(AppfontSNfname, CInt(48), AppfontSNfStyle)
+                lbl_ShopName.Font = New Font(AppfontSNfname, 48, AppfontSNfStyle)
             Catch ex As Exception
                 lbl_ShopName.Font = New System.Drawing.Font("Impact", 48, FontStyle.Underline)
             End Try
@@ -262,7 +256,7 @@ Partial Public Class frm_AutoShutdown
 
             lbl_PcName.Top = lbl_ShopName.Top + (lbl_ShopName.Height - 10)
             Try
-                lbl_PcName.Font = New Font(AppfontPNfname, CInt(28), AppfontPNfStyle)
+                lbl_PcName.Font = New Font(AppfontPNfname, 28, AppfontPNfStyle)
             Catch ex As Exception
                 lbl_PcName.Font = New System.Drawing.Font("Impact", 28, FontStyle.Bold)
             End Try
@@ -435,9 +429,7 @@ Partial Public Class frm_AutoShutdown
                 If pb_1.Image IsNot Nothing Then pb_1.Image.Dispose()
                 If frm_Setting.cb_AdvBackground.CheckState = CheckState.Unchecked Then
 
-                    Dim file3 As New IO.FileInfo(frm_Setting.txt_AppBackground.Text)
-                    Dim fileSize3 As Long = file3.Length
-                    If fileSize3 > 100000000 Then
+                    If New IO.FileInfo(frm_Setting.txt_AppBackground.Text).Length > 100000000 Then
                         pb_1.Image = Nothing
                     Else
                         pb_1.Image = Image.FromFile(frm_Setting.txt_AppBackground.Text)
@@ -448,23 +440,19 @@ Partial Public Class frm_AutoShutdown
 
                     Try
 
-                        Dim file5 As New IO.FileInfo("" + frm_Setting.txt_AppBackground.Text + "\" + System.Environment.MachineName + ".jpg")
-                        Dim fileSize5 As Long = file5.Length
-                        If fileSize5 > 100000000 Then
+                        If New IO.FileInfo(frm_Setting.txt_AppBackground.Text + "\" + System.Environment.MachineName + ".jpg").Length > 100000000 Then
                             pb_1.Image = Nothing
                         Else
-                            pb_1.Image = Image.FromFile("" + frm_Setting.txt_AppBackground.Text + "\" + System.Environment.MachineName + ".jpg")
+                            pb_1.Image = Image.FromFile(frm_Setting.txt_AppBackground.Text + "\" + System.Environment.MachineName + ".jpg")
                             pb_1.SizeMode = PictureBoxSizeMode.Zoom
                         End If
 
                     Catch ex As Exception
 
-                        Dim file5 As New IO.FileInfo("" + frm_Setting.txt_AppBackground.Text + "\" + System.Environment.MachineName + ".gif")
-                        Dim fileSize5 As Long = file5.Length
-                        If fileSize5 > 100000000 Then
+                        If New IO.FileInfo(frm_Setting.txt_AppBackground.Text + "\" + System.Environment.MachineName + ".gif").Length > 100000000 Then
                             pb_1.Image = Nothing
                         Else
-                            pb_1.Image = Image.FromFile("" + frm_Setting.txt_AppBackground.Text + "\" + System.Environment.MachineName + ".gif")
+                            pb_1.Image = Image.FromFile(frm_Setting.txt_AppBackground.Text + "\" + System.Environment.MachineName + ".gif")
                             pb_1.SizeMode = PictureBoxSizeMode.Zoom
                         End If
 
@@ -514,10 +502,8 @@ Partial Public Class frm_AutoShutdown
                 Me.Opacity = 0.5
             End If
 
-            Dim tsec As Integer = 60
-
             ShutdownTimerPrev.Interval = 1000
-            lbl_ShutdownTimer.Text = tsec
+            lbl_ShutdownTimer.Text = 60
             ShutdownTimerPrev.Start()
 
             BannerTimer.Interval = 100

@@ -7,15 +7,11 @@ Partial Public Class frm_AutoShutdown
         Dim LbsNew As Graphics
 
         Try
-            Dim fileInfo As FileInfo
-            Dim files As Long
             If pb_1.Image IsNot Nothing Then pb_1.Image.Dispose()
             If AppAdvBackground = "NO" Then
-                fileInfo = New FileInfo(AppBackground)
-                files = fileInfo.Length
                 ' The size limit is 100,000,000 bytes. A larger file leaves the background blank
                 ' rather than being loaded.
-                If files > 100000000 Then
+                If New FileInfo(AppBackground).Length > 100000000 Then
                     pb_1.Image = Nothing
                 Else
                     pb_1.Image = Image.FromFile(AppBackground)
@@ -25,31 +21,19 @@ Partial Public Class frm_AutoShutdown
                 Try
                     ' In advanced mode AppBackground is a folder, and each PC shows its own
                     ' <MachineName>.jpg from it.
-                    Dim file2 As FileInfo = New FileInfo("" _
-                    + (AppBackground + ("\" _
-                    + (System.Environment.MachineName + ".jpg"))))
-                    Dim file2s As Long
-                    file2s = file2.Length
-                    If file2s > 100000000 Then
+                    If New FileInfo(AppBackground + "\" + System.Environment.MachineName + ".jpg").Length > 100000000 Then
                         pb_1.Image = Nothing
                     Else
-                        pb_1.Image = Image.FromFile("" + (AppBackground + ("\" _
-                        + (System.Environment.MachineName + ".jpg"))))
+                        pb_1.Image = Image.FromFile(AppBackground + "\" + System.Environment.MachineName + ".jpg")
                         pb_1.SizeMode = PictureBoxSizeMode.Zoom
                     End If
                 Catch ex As Exception
                     ' If the .jpg is missing or fails to load, <MachineName>.gif in the same
                     ' folder is tried next.
-                    Dim file3 As FileInfo = New FileInfo("" _
-                    + (AppBackground + ("\" _
-                    + (System.Environment.MachineName + ".gif"))))
-                    Dim file3s As Long
-                    file3s = file3.Length
-                    If file3s > 100000000 Then
+                    If New FileInfo(AppBackground + "\" + System.Environment.MachineName + ".gif").Length > 100000000 Then
                         pb_1.Image = Nothing
                     Else
-                        pb_1.Image = Image.FromFile("" + (AppBackground + ("\" _
-                        + (System.Environment.MachineName + ".gif"))))
+                        pb_1.Image = Image.FromFile(AppBackground + "\" + System.Environment.MachineName + ".gif")
                         pb_1.SizeMode = PictureBoxSizeMode.Zoom
                     End If
                 End Try
@@ -135,9 +119,7 @@ Partial Public Class frm_AutoShutdown
         ' Below the SaveAdd and SaveNew are the calculation to automatic increase number of coin
         Try
             Dim SaveAdd As Integer
-            Dim fs As System.IO.FileStream
             Dim SaveNew As Integer
-            Dim fss As System.IO.FileStream
             ' Only an exact hit of zero triggers a write, so CoinCounterTimer must start at 1 or
             ' more.
             CoinCounterTimer = (CoinCounterTimer - 1)
@@ -148,8 +130,7 @@ Partial Public Class frm_AutoShutdown
                         If My.Computer.FileSystem.FileExists(AppCoinCounterPath) Then
 
                         Else
-                            fs = System.IO.File.Create(AppCoinCounterPath)
-                            fs.Close()
+                            System.IO.File.Create(AppCoinCounterPath).Close()
                         End If
                         ' The label holds the running count and the file is only overwritten with
                         ' it. An empty label counts as 0, and "Err" from a failed write takes the
@@ -161,19 +142,14 @@ Partial Public Class frm_AutoShutdown
                     Else
                         ' In advanced mode AppCoinCounterPath is a folder holding one
                         ' <MachineName>.txt per PC.
-                        If My.Computer.FileSystem.FileExists("" _
-                            + (AppCoinCounterPath + ("\" _
-                            + (System.Environment.MachineName + ".txt")))) Then
+                        If My.Computer.FileSystem.FileExists(AppCoinCounterPath + "\" + System.Environment.MachineName + ".txt") Then
 
                         Else
-                            fss = System.IO.File.Create("" + (AppCoinCounterPath + ("\" _
-                            + (System.Environment.MachineName + ".txt"))))
-                            fss.Close()
+                            System.IO.File.Create(AppCoinCounterPath + "\" + System.Environment.MachineName + ".txt").Close()
                         End If
                         If lbl_coincount.Text = "Err" Then lbl_coincount.Text = Val(System.IO.File.ReadAllText(AppCoinCounterPath + "\" + System.Environment.MachineName + ".txt"))
                         SaveNew = IIf(lbl_coincount.Text = "", 0, lbl_coincount.Text)
-                        System.IO.File.WriteAllText("" + (AppCoinCounterPath + ("\" _
-                        + (System.Environment.MachineName + ".txt"))), SaveNew + 1)
+                        System.IO.File.WriteAllText(AppCoinCounterPath + "\" + System.Environment.MachineName + ".txt", SaveNew + 1)
                         lbl_coincount.Text = SaveNew + 1
                     End If
 
@@ -234,9 +210,7 @@ Partial Public Class frm_AutoShutdown
                 ' The admin password box stays open for 15 ticks. At zero it is hidden, the normal
                 ' banner comes back, and the timer resets for the next login.
                 AdminLoginTimer = (AdminLoginTimer - 1)
-                Dim Die As String
-                Die = AdminLoginTimer.ToString()
-                lbl_banner2.Text = "Admin Login timeout in: " & Die & ""
+                lbl_banner2.Text = "Admin Login timeout in: " & AdminLoginTimer.ToString()
                 If AdminLoginTimer = 0 Then
                     AdminLogin = False
                     AdminLoginTimer = 15

@@ -24,8 +24,7 @@ Public Class frm_NoActiveUser
         If lbl_shutdowntime.Text = "15" Then
             If lbl_message.Text = "It appears that there is unusual kboard and mouse Activity." Then
                 Try
-                    Dim Proacsps() As System.Diagnostics.Process = System.Diagnostics.Process.GetProcesses
-                    For Each proc As Process In Proacsps
+                    For Each proc As Process In System.Diagnostics.Process.GetProcesses
                         ' A process that exits or refuses to end is passed over, and the scan goes on.
                         Try
                             If proc.MainWindowTitle.ToUpper.Contains("AUTO CLICKER") Or proc.MainWindowTitle.ToUpper.Contains("AUTOCLICKER") Or proc.MainWindowTitle.ToUpper.Contains("AUTO-CLICKER") Then

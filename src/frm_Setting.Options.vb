@@ -5,9 +5,8 @@ Partial Public Class frm_Setting
     ' Color Value
     Private Sub btn_txtcolor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_txtcolor.Click
         ' Only R, G and B are stored, so alpha from the dialog is not kept.
-        Dim result As DialogResult = ColorDialog1.ShowDialog()
         ' See if OK was pressed
-        If (result = DialogResult.OK) Then
+        If ColorDialog1.ShowDialog() = DialogResult.OK Then
             lbl_sample.ForeColor = ColorDialog1.Color
             TextColorValueR = ColorDialog1.Color.R
             TextColorValueG = ColorDialog1.Color.G
@@ -53,13 +52,9 @@ Partial Public Class frm_Setting
                     If opf.ShowDialog = DialogResult.OK Then
                         opf.RestoreDirectory = True
                         txt_AppBackground.Text = opf.FileName
-                        Dim f As System.IO.FileInfo
-                        f = New System.IO.FileInfo(txt_AppBackground.Text)
-                        Dim size As Int64
-                        size = f.Length
                         ' 100000000 bytes is the 100MB in the message, so a file of exactly
                         ' 100,000,000 bytes is accepted.
-                        If size > 100000000 Then
+                        If New System.IO.FileInfo(txt_AppBackground.Text).Length > 100000000 Then
                             MsgBox("The wallpaper you have selected is too large. The maximum size is 100MB.", MsgBoxStyle.Exclamation, "Background")
                             txt_AppBackground.Text = ""
 
@@ -67,7 +62,7 @@ Partial Public Class frm_Setting
                     End If
                 Finally
                     If Not opf Is Nothing Then
-                        DirectCast(opf, IDisposable).Dispose()
+                        opf.Dispose()
                     End If
                 End Try
             Else
@@ -79,7 +74,7 @@ Partial Public Class frm_Setting
                     End If
                 Finally
                     If Not fbd Is Nothing Then
-                        DirectCast(fbd, IDisposable).Dispose()
+                        fbd.Dispose()
                     End If
                 End Try
             End If
@@ -192,8 +187,8 @@ Partial Public Class frm_Setting
                         txt_logfilepath.Text = fbd2.SelectedPath
                         ' Example path: the folder \\Server\Counter on machine PC-1 reads
                         ' \\Server\Counter\PC-1.txt.
-                        If My.Computer.FileSystem.FileExists("" & txt_logfilepath.Text & "\" & Environment.MachineName & ".txt") Then
-                            Using reader1 As New StreamReader("" & txt_logfilepath.Text & "\" & Environment.MachineName & ".txt")
+                        If My.Computer.FileSystem.FileExists(txt_logfilepath.Text & "\" & Environment.MachineName & ".txt") Then
+                            Using reader1 As New StreamReader(txt_logfilepath.Text & "\" & Environment.MachineName & ".txt")
                                 lresultcoin = reader1.ReadLine()
                             End Using
                             lbl_coincount.Text = IIf(lresultcoin = "", 0, lresultcoin) 'readfile
@@ -213,7 +208,7 @@ Partial Public Class frm_Setting
                 End If
             Finally
                 If Not fbd2 Is Nothing Then
-                    DirectCast(fbd2, IDisposable).Dispose()
+                    fbd2.Dispose()
                 End If
             End Try
         End If
@@ -243,8 +238,8 @@ Partial Public Class frm_Setting
                     Else : lbl_coincount.Text = "Err"
                     End If
                 Else
-                    If My.Computer.FileSystem.FileExists("" & txt_logfilepath.Text & "\" & Environment.MachineName & ".txt") Then
-                        File.WriteAllText("" & txt_logfilepath.Text & "\" & Environment.MachineName & ".txt", "")
+                    If My.Computer.FileSystem.FileExists(txt_logfilepath.Text & "\" & Environment.MachineName & ".txt") Then
+                        File.WriteAllText(txt_logfilepath.Text & "\" & Environment.MachineName & ".txt", "")
                         frm_AutoShutdown.lbl_coincount.Text = "0"
                         lbl_coincount.Text = "0"
                     Else : lbl_coincount.Text = "Err"
@@ -397,13 +392,9 @@ Partial Public Class frm_Setting
             Try
                 If cb_AdvBackground.CheckState = CheckState.Unchecked Then
 
-                    Dim f As System.IO.FileInfo
                     ' A typed path gets the same size check as a browsed one. A missing file
                     ' throws from Length and is handled by the Catch below.
-                    f = New System.IO.FileInfo(txt_AppBackground.Text)
-                    Dim size As Int64
-                    size = f.Length
-                    If size > 100000000 Then
+                    If New System.IO.FileInfo(txt_AppBackground.Text).Length > 100000000 Then
                         MsgBox("" & _
                                "The wallpaper you have selected is too large. The maximum size is 100MB." & vbCrLf & vbCrLf & _
                                "Please make sure to use a correct wallpaper base on your computer and monitor specification.", MsgBoxStyle.Exclamation, "Background")

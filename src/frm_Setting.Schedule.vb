@@ -286,11 +286,9 @@ Partial Public Class frm_Setting
     End Sub
 
     Private Sub btn_txtcolor2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btn_txtcolor2.Click
-        Dim result As DialogResult
-        result = ColorDialog2.ShowDialog
         ' The colour changes only on OK. Cancelling keeps the previous sample colour and stored
         ' components.
-        If result = Windows.Forms.DialogResult.OK Then
+        If ColorDialog2.ShowDialog = Windows.Forms.DialogResult.OK Then
             lbl_sample2.ForeColor = ColorDialog2.Color
             ' Each component is a byte from 0 to 255 stored as text. For example, orange gives
             ' "255", "128" and "0".

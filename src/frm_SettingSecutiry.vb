@@ -15,7 +15,7 @@ Public Class frm_SettingSecutiry
         If e.KeyCode = Keys.Enter Then login()
     End Sub
     Private Sub frm_SettingSecutiry_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        Me.Text = "AS Security " & frm_AutoShutdown.AppVersion & ""
+        Me.Text = "AS Security " & frm_AutoShutdown.AppVersion
 
         ' The power buttons are enabled only when this setting is exactly "YES"; any other value
         ' disables them.
@@ -92,16 +92,14 @@ Public Class frm_SettingSecutiry
     End Sub
 
     Private Sub btn_shutdown_Click(sender As System.Object, e As System.EventArgs) Handles btn_shutdown.Click
-        Dim washa As MsgBoxResult = MsgBox("Are you sure you want to shut down your computer now?", MsgBoxStyle.OkCancel)
-        If washa = MsgBoxResult.Ok Then
+        If MsgBox("Are you sure you want to shut down your computer now?", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
             ' -f closes running programs without waiting, and -t 00 means no delay.
             System.Diagnostics.Process.Start("shutdown", "-s -f -t 00")
         End If
     End Sub
 
     Private Sub btn_restart_Click(sender As System.Object, e As System.EventArgs) Handles btn_restart.Click
-        Dim washa As MsgBoxResult = MsgBox("Are you sure you want to restart your computer now?", MsgBoxStyle.OkCancel)
-        If washa = MsgBoxResult.Ok Then
+        If MsgBox("Are you sure you want to restart your computer now?", MsgBoxStyle.OkCancel) = MsgBoxResult.Ok Then
             System.Diagnostics.Process.Start("shutdown", "-r -f -t 00")
         End If
     End Sub
