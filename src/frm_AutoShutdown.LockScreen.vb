@@ -250,9 +250,9 @@ Partial Public Class frm_AutoShutdown
             Catch ex As Exception
                 lbl_ShopName.Font = New System.Drawing.Font("Impact", 48, FontStyle.Underline)
             End Try
-            Dim graphics2 As Graphics = lbl_ShopName.CreateGraphics()
-            lbl_ShopName.Height = CInt(graphics2.MeasureString(lbl_ShopName.Text, lbl_ShopName.Font).Height)
-            graphics2.Dispose()
+            Dim graphics As Graphics = lbl_ShopName.CreateGraphics()
+            lbl_ShopName.Height = CInt(graphics.MeasureString(lbl_ShopName.Text, lbl_ShopName.Font).Height)
+            graphics.Dispose()
 
             lbl_PcName.Top = lbl_ShopName.Top + (lbl_ShopName.Height - 10)
             Try
@@ -260,9 +260,9 @@ Partial Public Class frm_AutoShutdown
             Catch ex As Exception
                 lbl_PcName.Font = New System.Drawing.Font("Impact", 28, FontStyle.Bold)
             End Try
-            Dim graphics3 As Graphics = lbl_PcName.CreateGraphics()
-            lbl_PcName.Height = CInt(graphics3.MeasureString(lbl_PcName.Text, lbl_PcName.Font).Height)
-            graphics3.Dispose()
+            Dim g As Graphics = lbl_PcName.CreateGraphics()
+            lbl_PcName.Height = CInt(g.MeasureString(lbl_PcName.Text, lbl_PcName.Font).Height)
+            g.Dispose()
 
             Me.Enabled = True
             Me.CenterToScreen()

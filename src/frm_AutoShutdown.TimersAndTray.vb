@@ -4,7 +4,7 @@ Partial Public Class frm_AutoShutdown
 
     Public Sub App_background()
         Dim g As Graphics
-        Dim LbsNew As Graphics
+        Dim graphics As Graphics
 
         Try
             If pb_1.Image IsNot Nothing Then pb_1.Image.Dispose()
@@ -44,11 +44,11 @@ Partial Public Class frm_AutoShutdown
             Catch ex As Exception
                 lbl_ShopName.Font = New Font("Impact", 48, FontStyle.Underline)
             End Try
-            LbsNew = lbl_ShopName.CreateGraphics
+            graphics = lbl_ShopName.CreateGraphics
             ' The label height is fitted to the measured text, so the PC name below moves with the
             ' font size.
-            lbl_ShopName.Height = LbsNew.MeasureString(lbl_ShopName.Text, lbl_ShopName.Font).Height
-            LbsNew.Dispose()
+            lbl_ShopName.Height = graphics.MeasureString(lbl_ShopName.Text, lbl_ShopName.Font).Height
+            graphics.Dispose()
             ' The PC name sits 10 px higher than the shop name's bottom edge, so the two labels
             ' overlap slightly.
             lbl_PcName.Top = lbl_ShopName.Top + (lbl_ShopName.Height - 10)

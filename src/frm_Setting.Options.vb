@@ -157,9 +157,9 @@ Partial Public Class frm_Setting
                     My.Computer.FileSystem.WriteAllText(SaveFileDialog.FileName, "", True)
                     txt_logfilepath.Text = SaveFileDialog.FileName
                     If My.Computer.FileSystem.FileExists(txt_logfilepath.Text) Then
-                        Using reader1 As New StreamReader(txt_logfilepath.Text)
+                        Using reader As New StreamReader(txt_logfilepath.Text)
                             ' Only the first line is read, and it is taken as the coin count.
-                            lresultcoin = reader1.ReadLine()
+                            lresultcoin = reader.ReadLine()
                         End Using
                         ' ReadLine returns Nothing on an empty file, and VB compares Nothing equal
                         ' to "", so an empty or new file shows 0.
@@ -179,17 +179,17 @@ Partial Public Class frm_Setting
                 End If
             End If
         Else
-            Dim fbd2 As New FolderBrowserDialog()
+            Dim fbd As New FolderBrowserDialog()
             Dim lresultcoin As String
             Try
-                If fbd2.ShowDialog = DialogResult.OK Then
+                If fbd.ShowDialog = DialogResult.OK Then
                     Try
-                        txt_logfilepath.Text = fbd2.SelectedPath
+                        txt_logfilepath.Text = fbd.SelectedPath
                         ' Example path: the folder \\Server\Counter on machine PC-1 reads
                         ' \\Server\Counter\PC-1.txt.
                         If My.Computer.FileSystem.FileExists(txt_logfilepath.Text & "\" & Environment.MachineName & ".txt") Then
-                            Using reader1 As New StreamReader(txt_logfilepath.Text & "\" & Environment.MachineName & ".txt")
-                                lresultcoin = reader1.ReadLine()
+                            Using reader As New StreamReader(txt_logfilepath.Text & "\" & Environment.MachineName & ".txt")
+                                lresultcoin = reader.ReadLine()
                             End Using
                             lbl_coincount.Text = IIf(lresultcoin = "", 0, lresultcoin) 'readfile
                             btn_coincountreset.Enabled = True
@@ -207,8 +207,8 @@ Partial Public Class frm_Setting
                     End If
                 End If
             Finally
-                If Not fbd2 Is Nothing Then
-                    fbd2.Dispose()
+                If Not fbd Is Nothing Then
+                    fbd.Dispose()
                 End If
             End Try
         End If

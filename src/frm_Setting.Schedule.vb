@@ -227,29 +227,29 @@ Partial Public Class frm_Setting
 
         ' Each checked day contributes its three-letter name, and unchecked days contribute an
         ' empty string.
-        Dim aday1, aday2, aday3, aday4, aday5, aday6, aday7, dates As String
+        Dim mon, tue, wed, thu, fri, sat, sun, days As String
 
-        aday1 = ""
-        aday2 = ""
-        aday3 = ""
-        aday4 = ""
-        aday5 = ""
-        aday6 = ""
-        aday7 = ""
-        If cb_mon.CheckState = CheckState.Checked Then aday1 = "Mon"
-        If cb_tue.CheckState = CheckState.Checked Then aday2 = "Tue"
-        If cb_wed.CheckState = CheckState.Checked Then aday3 = "Wed"
-        If cb_thu.CheckState = CheckState.Checked Then aday4 = "Thu"
-        If cb_fri.CheckState = CheckState.Checked Then aday5 = "Fri"
-        If cb_sat.CheckState = CheckState.Checked Then aday6 = "Sat"
-        If cb_sun.CheckState = CheckState.Checked Then aday7 = "Sun"
+        mon = ""
+        tue = ""
+        wed = ""
+        thu = ""
+        fri = ""
+        sat = ""
+        sun = ""
+        If cb_mon.CheckState = CheckState.Checked Then mon = "Mon"
+        If cb_tue.CheckState = CheckState.Checked Then tue = "Tue"
+        If cb_wed.CheckState = CheckState.Checked Then wed = "Wed"
+        If cb_thu.CheckState = CheckState.Checked Then thu = "Thu"
+        If cb_fri.CheckState = CheckState.Checked Then fri = "Fri"
+        If cb_sat.CheckState = CheckState.Checked Then sat = "Sat"
+        If cb_sun.CheckState = CheckState.Checked Then sun = "Sun"
         ' Day names are joined without separators, always in Mon-to-Sun order. For example, Thu
         ' and Mon checked gives "MonThu". noti_sheduler finds days by substring match, so these
         ' exact three-letter names must be kept.
-        dates = aday1 & aday2 & aday3 & aday4 & aday5 & aday6 & aday7
+        days = mon & tue & wed & thu & fri & sat & sun
         ' Columns are days, start, end and message. Times are stored as 24-hour "HH:mm:ss" text,
         ' so 10:00 pm becomes "22:00:00".
-        dg_1.Rows.Add(dates, Format(dp_noti1from.Value, "HH:mm:ss"), Format(dp_noti1to.Value, "HH:mm:ss"), txt_message.Text)
+        dg_1.Rows.Add(days, Format(dp_noti1from.Value, "HH:mm:ss"), Format(dp_noti1to.Value, "HH:mm:ss"), txt_message.Text)
         ' Resets the day boxes and the count label so the next add starts from a blank selection.
         clear_noti_scheduler()
         gb_scheduler.Visible = False
